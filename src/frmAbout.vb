@@ -1,0 +1,17 @@
+Public Class frmAbout
+
+    Public Sub New()
+        MyBase.New()
+
+        InitializeComponent()
+
+        Me.lblVersion.Text = GetVersion()
+
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.Close()
+
+    End Sub
+
+End Class
