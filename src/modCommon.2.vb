@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Module modCommon
+Partial Module modCommon
 
     Public Function GetExtension(ByVal Filename As String) As String
 
