@@ -97,7 +97,7 @@ Public Class frmMain
 
         Next s
 
-        Me.cboExtensions.SelectedText = "*"
+        Me.cboExtensions.SelectedItem = "*"
 
     End Sub
 
