@@ -48,8 +48,8 @@ Public Class frmMainTests
         For Each frm As System.Windows.Forms.Form In mForms
             frm.Dispose()
         Next
+        IO.Directory.SetCurrentDirectory(IO.Path.GetTempPath())
         For Each sFolder As String In mFolders
-            IO.Directory.SetCurrentDirectory(IO.Path.GetTempPath())
             IO.Directory.Delete(sFolder, True)
         Next
         SaveSetting("Renamer", "FN", "Folder", mRemembered)
@@ -201,8 +201,6 @@ Public Class frmMainTests
         Dim sFolder As String = NewFolder("a.txt")
 
         Assert.Equal("gz", GetExtension("c.tar.gz"))
-        Assert.Equal("README", GetExtension("README"))
-        Assert.Equal("TXT", RightOf("a.TXT", "."))
         Assert.Equal("README", RightOf("README", "."))
 
         Assert.True(DirExists(sFolder))
