@@ -38,13 +38,13 @@ Partial Module modCommon
         thefile = Trim(thefile)
         If thefile <> "" Then
             ' The trailing backslash makes Dir look inside the folder, so any entry returned means
-            ' the folder exists.
+            ' the folder exists; an empty folder returns none, so Directory.Exists answers for it.
             If Right(thefile, 1) <> "\" Then
                 thefile = thefile & "\"
             End If
             DirExists = False
             testdir = Dir(thefile, FileAttribute.Directory)
-            If testdir <> "" Then
+            If testdir <> "" Or IO.Directory.Exists(thefile) Then
                 DirExists = True
             End If
         End If

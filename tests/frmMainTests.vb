@@ -207,6 +207,8 @@ Public Class frmMainTests
         Assert.True(DirExists(sFolder & "\"))
         Assert.False(DirExists(IO.Path.Combine(sFolder, "missing")))
         Assert.False(DirExists(""))
+
+        Assert.Equal(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location) & IO.Path.DirectorySeparatorChar, GetPath())
     End Sub
 
 End Class
