@@ -17,8 +17,6 @@ Public Class frmMain
     End Sub
 
     Public Sub SelectFolder()
-        Dim sDir As String
-
 
         If Me.fldBrowse.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
@@ -69,7 +67,6 @@ Public Class frmMain
     Public Sub UpdateExtensions()
         Dim s As String, sFile As String
         Dim hash As New Hashtable
-        Dim li As New ListViewItem
 
         Me.cboExtensions.Items.Clear()
 
@@ -304,7 +301,7 @@ Public Class frmMain
         Dim sPath As String
 
         Dim Count As Long
-        Dim sNewFileName As String, sOldFile As String
+        Dim sNewFileName As String
         Dim sNewFullPath As String, sOldFullPath As String
 
         ' Trailing backslash lets file names be appended directly.

@@ -144,7 +144,6 @@ Partial Module modCommon
     End Function
 
     Public Function ConstructDate(ByVal strDate As String) As Date
-        Dim dtTemp As DateTime
         Dim intYear As Integer, intMonth As Integer, intDay As Integer
 
         ' Expects "dd?mm?yyyy" with any separators; shorter input gives the default Date, while
@@ -155,8 +154,7 @@ Partial Module modCommon
             intYear = CInt(Right(strDate, 4))
             intMonth = CInt(Mid(strDate, 4, 2))
             intDay = CInt(Left(strDate, 2))
-            dtTemp = New DateTime(intYear, intMonth, intDay)
-            ConstructDate = dtTemp
+            ConstructDate = New DateTime(intYear, intMonth, intDay)
         End If
 
     End Function
@@ -199,11 +197,7 @@ Partial Module modCommon
     ''' </summary>
     Public Function LeftOf(ByVal theString As String, ByVal theKey As String) As String
         Dim lngStart As Integer
-        Dim lngLenSource As Integer
-        Dim lngLenKey As Integer
 
-        lngLenSource = Len(theString)
-        lngLenKey = Len(theKey)
         lngStart = InStr(1, theString, theKey, CompareMethod.Text)
 
         If lngStart > 0 Then
@@ -223,7 +217,7 @@ Partial Module modCommon
 
         ' Tries Base0.ext, Base1.ext and so on from StartCount; a StartCount beyond Integer range
         ' jumps to L0 and returns "".
-        lngCounter = CInt(0 + StartCount)
+        lngCounter = CInt(StartCount)
         Do
             strTemp = BaseFileName & MakeString(lngCounter) & "." & Extension
             lngCounter = lngCounter + 1
@@ -270,7 +264,6 @@ L0:
         ' Drops the folder part first, then everything from the last dot, so "C:\a\b.tar.gz" gives
         ' "b.tar"; pathName and pathname are the same variable.
         Basename = pathname
-        pathName = pathname
 
         blnFound = False
         intStop = 1

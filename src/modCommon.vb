@@ -1,11 +1,8 @@
 Partial Module modCommon
 
     Function GetPath() As String
-        Dim ipos As Long
         Dim sTemp As String
         sTemp = System.Reflection.Assembly.GetExecutingAssembly.Location
-
-        ipos = Len(sTemp)
 
         Try
             ' Keeps everything up to and including the last path separator.
