@@ -38,7 +38,7 @@ Public Class frmMain
     End Sub
 
     Dim Loading As Boolean
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sDir As String
         Loading = True
         Me.txtFolder.Text = flstMain.Path
@@ -199,7 +199,7 @@ Public Class frmMain
     Public Function GetNewFilename(ByVal OriginalFilename As String, ByVal Count As Long) As String
         'We need to get these because of the custom stuff below
         Dim sExt As String, sTemp As String
-        Dim sNumber As String, sName As String
+        Dim sNewExt As String, sName As String
 
         'Get extension
         sExt = RightOf(OriginalFilename, ".")
@@ -216,10 +216,10 @@ Public Class frmMain
         End If
 
         'Get new extension
-        sNumber = Format$(Count, "000")
+        sNewExt = Format$(Count, "000")
 
-        If Me.rbCustom.Checked = True Then sNumber = txtExtention.Text
-        If Me.rbNone.Checked = True Then sNumber = sExt
+        If Me.rbCustom.Checked = True Then sNewExt = txtExtention.Text
+        If Me.rbNone.Checked = True Then sNewExt = sExt
 
         'Replace, if any...
         If Me.chkReplace.Checked = True Then
@@ -238,7 +238,7 @@ Public Class frmMain
 
         End If
 
-        Return sTemp & "." & sNumber
+        Return sTemp & "." & sNewExt
 
 
     End Function

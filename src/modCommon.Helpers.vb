@@ -262,8 +262,8 @@ L0:
         Dim intStop As Integer, blnFound As Boolean, intTemp As Integer, intStart As Integer
 
         ' Drops the folder part first, then everything from the last dot, so "C:\a\b.tar.gz" gives
-        ' "b.tar"; pathName and pathname are the same variable.
-        Basename = pathname
+        ' "b.tar".
+        Basename = pathName
 
         blnFound = False
         intStop = 1
@@ -281,7 +281,7 @@ L0:
             Basename = Mid$(pathName, intTemp + 1, Len(pathName))
         End If
 
-        pathname = Basename
+        pathName = Basename
 
         ' The folder loop may have set blnFound, so it is reset before the dot search; a name with
         ' no dot is returned whole.

@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Each job of frmMain, driven as a user would: the form is shown so that Form1_Load runs, controls are
+' Each job of frmMain, driven as a user would: the form is shown so that frmMain_Load runs, controls are
 ' set and buttons and menus pressed. The remembered folder and the current folder are shared, so the
 ' tests run one at a time, and the remembered folder is put back afterwards.
 Public Class frmMainTests
