@@ -247,11 +247,11 @@ L0:
     Public Function TrimQuotes(ByVal theSuspect As String) As String
         TrimQuotes = theSuspect
 
-        If Left(TrimQuotes, 1) = Chr(34) Then
+        If Left(TrimQuotes, 1) = ControlChars.Quote Then
             TrimQuotes = Right(TrimQuotes, Len(TrimQuotes) - 1)
         End If
 
-        If Right(TrimQuotes, 1) = Chr(34) Then
+        If Right(TrimQuotes, 1) = ControlChars.Quote Then
             TrimQuotes = Left(TrimQuotes, Len(TrimQuotes) - 1)
         End If
 
